@@ -1,0 +1,4 @@
+Public Class GeneraPDF
+
+
+End Class
