@@ -128,11 +128,12 @@ Public Class Main
 
         ' Missing owner details take priority over the trial checks. When more than 30 days have
         ' passed and the keys match, no branch applies and GRBTest keeps its current visibility.
+        ' This runs inside Load, which Show would follow by showing Main, so the Hide waits for it.
         If Trim(Usuario) = "" Or Trim(Mail) = "" Then
-            Hide()
+            BeginInvoke(New MethodInvoker(AddressOf Hide))
             Pedir_Correo.Show()
         ElseIf DiferenciaDeDias > 30 And Not Clave1 = Clave2 Then
-            Hide()
+            BeginInvoke(New MethodInvoker(AddressOf Hide))
             GRBTest.Visible = False
             TieneClave.Show()
         ElseIf DiferenciaDeDias <= 30 And Not Clave1 = Clave2 Then
