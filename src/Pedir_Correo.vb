@@ -111,7 +111,7 @@ Public Class Pedir_Correo
             ' thank-you mail does not include it.
             mensaje.Body = "Usuario Nombre: " & Tname.Text & vbCrLf & " Correo: " & TEmail.Text & vbCrLf & "Esta es la clave para el sistema: " & Clave1
 
-            Dim smtp As New SmtpClient("smtp.ionos.com")
+            Dim smtp As New SmtpClient(My.Settings.ServidorSmtp)
             smtp.Port = 587
             smtp.Credentials = New NetworkCredential("registro@misrecetas.example", "YOUR_SMTP_PASSWORD")
             smtp.EnableSsl = True
@@ -159,7 +159,7 @@ Public Class Pedir_Correo
             mensajeUsuario.To.Add(TEmail.Text)
             mensajeUsuario.Subject = "RE-REGISTRO Mis Recetas"
             mensajeUsuario.Body = MMmensaje
-            Dim smtpUsuario As New SmtpClient("smtp.ionos.com")
+            Dim smtpUsuario As New SmtpClient(My.Settings.ServidorSmtp)
             smtpUsuario.Port = 587
             smtpUsuario.Credentials = New NetworkCredential("registro@misrecetas.example", "YOUR_SMTP_PASSWORD")
             smtpUsuario.EnableSsl = True

@@ -186,11 +186,11 @@ Public Class Recipes
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-
+        ' KeyPress comes before the key reaches the text, so the search runs once the text has it.
+        LlenarDGV()
     End Sub
 
     Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress
-        LlenarDGV()
     End Sub
 
     Private Sub DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellContentClick
@@ -458,6 +458,8 @@ Public Class Recipes
                     If reader.Read() Then
                         Dim ultimoCodigo As Integer = reader.GetInt32(0) : M_codigo = ultimoCodigo.ToString()
                     End If
+                    ' An open reader keeps a lock on the file, and the next save would find it locked.
+                    reader.Close()
                 Catch ex As Exception : MessageBox.Show(ex.Message & "- ERROR M_Codigo") : End Try
             End If
 

@@ -65,6 +65,29 @@ Public Module Ayudas
         Sql("UPDATE Setup SET fecha = @p0, owner = 'ANA PEREZ', mail = 'ana@example.com' WHERE id = 1", Now.AddDays(-dias).ToString("MM/dd/yyyy"))
     End Sub
 
+    ''' <summary>A recipe stored as the program stores it: its Recetas1 row, and a Recetas2 line (2 TAZA) for
+    ''' each ingredient, with codigo equal to the recipe's id.</summary>
+    Public Function Receta(nombre As String, categoria As String, ParamArray ingredientes() As String) As Long
+        Sql("INSERT INTO Recetas1 (nombre, categoria, autor, labortime, cooktime, temperatura, personas, notas) VALUES (@p0, @p1, 'ANA', '    20 M', '    40 M', '180°C 356°F', '4', @p2)", nombre, categoria, "NOTAS DE " & nombre)
+        Dim id = CLng(Sql("SELECT MAX(id) FROM Recetas1").Single()(0))
+        For Each ingrediente In ingredientes
+            Sql("INSERT INTO Recetas2 (nombre, categoria, autor, cantidad, medida, ingrediente, comentario, codigo) VALUES (@p0, @p1, 'ANA', '2', 'TAZA', @p2, 'FINO', @p3)", nombre, categoria, ingrediente, id.ToString())
+        Next
+        Return id
+    End Function
+
+    ''' <summary>A click on the header of row fila of a grid, which first makes that row current, as the mouse does.</summary>
+    Public Sub ClicEnFila(grilla As DataGridView, fila As Integer)
+        grilla.CurrentCell = grilla.Rows(fila).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grilla,
+            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+    End Sub
+
+    ''' <summary>The values of one column of a grid, its entry row left out.</summary>
+    Public Function Columna(grilla As DataGridView, col As Integer) As String()
+        Return grilla.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToArray()
+    End Function
+
     ''' <summary>Runs sql with @p0, @p1... taken from valores; returns the rows read.</summary>
     Public Function Sql(consulta As String, ParamArray valores() As Object) As List(Of Object())
         Dim filas As New List(Of Object())

@@ -38,6 +38,15 @@ Namespace My
                 Me("idioma_") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("smtp.ionos.com")>  _
+        Public ReadOnly Property ServidorSmtp() As String
+            Get
+                Return CType(Me("ServidorSmtp"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
