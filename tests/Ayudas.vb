@@ -155,6 +155,22 @@ Public Module Ayudas
                End Sub
     End Function
 
+    ''' <summary>The answer to a print dialog: keeps what caja holds then, which is what the form prints, and clicks OK.</summary>
+    Public Function Imprimir(caja As Func(Of RichTextBox), impreso As List(Of String)) As Action(Of Form)
+        Return Sub(f)
+                   impreso.Add(caja().Text)
+                   Pulsar("OK")(f)
+               End Sub
+    End Function
+
+    ''' <summary>Asserts that a printed recipe holds its header, times, two lines and notes (as made by Receta).</summary>
+    Public Sub RecetaImpresa(texto As String, nombre As String, categoria As String, ingrediente1 As String, ingrediente2 As String)
+        Assert.StartsWith(nombre & vbLf & categoria & vbLf & "ANA" & vbLf & "Preparation:(20 M)  Cooking:(40 M)  Temperature:(180°C 356°F)  Peoples:(4)", texto.Replace(vbCr, ""))
+        Assert.Contains("2" & vbTab & "TAZA " & ingrediente1 & " FINO", texto)
+        Assert.Contains("2" & vbTab & "TAZA " & ingrediente2 & " FINO", texto)
+        Assert.EndsWith("NOTAS DE " & nombre, texto)
+    End Sub
+
     ''' <summary>A mouse click on a control that has no PerformClick, such as a PictureBox.</summary>
     Public Sub Clic(control As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})

@@ -141,4 +141,17 @@ Public Class Recetas
         Assert.Equal({"HARINA", "SAL"}, Sql("SELECT ingrediente FROM Recetas2").Select(Function(f) f(0)))
         EnPantalla(Sub() Assert.Equal({"PAN"}, Columna(Forma.DGV, 1)))
     End Sub
+
+    <Fact>
+    Public Sub ElBotonDeImprimirMandaLaRecetaAbiertaALaImpresora()
+        Receta("PAN", "HORNO", "HARINA", "SAL")
+        Receta("TARTA", "DULCE", "AZUCAR", "HUEVO")
+        Abrir()
+        Dim impreso As New List(Of String)
+        Respondiendo(Sub()
+                         ClicEnFila(Forma.DGV, Array.IndexOf(Columna(Forma.DGV, 1), "TARTA"))
+                         Forma.BTPdf.PerformClick()
+                     End Sub, Imprimir(Function() Forma.RichTextBox1, impreso))
+        RecetaImpresa(impreso.Single(), "TARTA", "DULCE", "AZUCAR", "HUEVO")
+    End Sub
 End Class
