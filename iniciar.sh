@@ -12,5 +12,5 @@ if ! (: > /dev/tcp/127.0.0.1/587) 2>/dev/null; then
     for i in $(seq 100); do (: > /dev/tcp/127.0.0.1/587) 2>/dev/null && break; sleep 0.2; done
 fi
 export DISPLAY="${PANTALLA:-:99}" MONO_IOMAP=all PATH="$PWD/stubs:$PATH"
-xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1280x1024x24 & sleep 2; }
+xdpyinfo >/dev/null 2>&1 || { Xvfb "$DISPLAY" -screen 0 1600x1200x24 & sleep 2; }
 exec mono src/bin/Debug/net48/RecetasCulinariasMellavik.exe

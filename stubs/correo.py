@@ -7,7 +7,6 @@ Run it with Debian's python3: /usr/bin/python3 stubs/correo.py"""
 import os
 import ssl
 import subprocess
-import tempfile
 import threading
 
 from aiosmtpd.controller import Controller
@@ -15,10 +14,14 @@ from aiosmtpd.handlers import Mailbox
 from aiosmtpd.smtp import AuthResult
 
 carpeta = os.path.join(os.environ.get("TMPDIR", "/tmp"), "recetas-correo")
-certificado = os.path.join(tempfile.mkdtemp(), "localhost.pem")
-subprocess.run(["openssl", "req", "-x509", "-newkey", "rsa:2048", "-nodes", "-days", "365",
-                "-subj", "/CN=localhost", "-addext", "subjectAltName=DNS:localhost",
-                "-keyout", certificado, "-out", certificado], check=True, capture_output=True)
+os.makedirs(carpeta, exist_ok=True)
+# One certificate, kept: cert-sync replaces a trusted one of the same name, and a new one each
+# start would make it drop both.
+certificado = os.path.join(carpeta, "localhost.pem")
+if not os.path.exists(certificado):
+    subprocess.run(["openssl", "req", "-x509", "-newkey", "rsa:2048", "-nodes", "-days", "3650",
+                    "-subj", "/CN=localhost", "-addext", "subjectAltName=DNS:localhost",
+                    "-keyout", certificado, "-out", certificado], check=True, capture_output=True)
 subprocess.run(["cert-sync", "--user", certificado], check=True, capture_output=True)
 
 tls = ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER)
