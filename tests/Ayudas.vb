@@ -142,6 +142,14 @@ Public Module Ayudas
         Assert.True(pendientes.Count = 0, "a dialog expected did not open; seen: " & String.Join(" | ", Dialogos))
     End Sub
 
+    ''' <summary>Shows Main and clicks one of its menu items, as the user opens a form.</summary>
+    Public Sub DesdeMain(item As Func(Of RecetasCulinarias_Mellavik.Main, ToolStripMenuItem), ParamArray respuestas() As Action(Of Form))
+        Respondiendo(Sub()
+                         Formas.Forms.Main.Show()
+                         item(Formas.Forms.Main).PerformClick()
+                     End Sub, respuestas)
+    End Sub
+
     ''' <summary>The answer that clicks the dialog's button whose text is texto.</summary>
     Public Function Pulsar(texto As String) As Action(Of Form)
         Return Sub(f) Boton(f, texto).PerformClick()

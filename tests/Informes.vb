@@ -14,10 +14,7 @@ Public Class Informes
     End Property
 
     Private Shared Sub Abrir(ParamArray respuestas() As Action(Of Form))
-        Respondiendo(Sub()
-                         Formas.Forms.Main.Show()
-                         Formas.Forms.Main.REPORTSMenuItem.PerformClick()
-                     End Sub, respuestas)
+        DesdeMain(Function(m) m.REPORTSMenuItem, respuestas)
     End Sub
 
     ''' <summary>Clicks Print with ALL chosen; returns the path of the PDF that the message names.</summary>

@@ -14,10 +14,7 @@ Public Class Recetas
     End Property
 
     Private Shared Sub Abrir(ParamArray respuestas() As Action(Of Form))
-        Respondiendo(Sub()
-                         Formas.Forms.Main.Show()
-                         Formas.Forms.Main.RecipesMenuItem.PerformClick()
-                     End Sub, respuestas)
+        DesdeMain(Function(m) m.RecipesMenuItem, respuestas)
     End Sub
 
     <Fact>
