@@ -210,6 +210,18 @@ Module Module1
         Return resultado
     End Function
 
+    ''' <summary>
+    ''' Mono's DataGridView raises no RowHeaderMouseClick, and a click on a row header leaves the
+    ''' current row where it was. On Mono, a click there makes that row current and calls the
+    ''' form's own handler; on .NET the grid raises the event itself.
+    ''' </summary>
+    Public Sub ClicEnEncabezadoDeFila(grilla As DataGridView, e As MouseEventArgs, manejador As Action(Of Object, DataGridViewCellMouseEventArgs))
+        Dim info As DataGridView.HitTestInfo = grilla.HitTest(e.X, e.Y)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse info.Type <> DataGridViewHitTestType.RowHeader Then Exit Sub
+        grilla.CurrentCell = grilla.Rows(info.RowIndex).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        manejador(grilla, New DataGridViewCellMouseEventArgs(-1, info.RowIndex, e.X, e.Y, e))
+    End Sub
+
     Public Function Mensaje(ByVal tx As String) As Boolean
         ' Only Yes returns True. Any other result falls out of the Select and the function returns
         ' the Boolean default, False.

@@ -197,6 +197,10 @@ Public Class Recipes
 
     End Sub
 
+    Private Sub DGV_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV.MouseClick
+        ClicEnEncabezadoDeFila(DGV, e, AddressOf DGV_RowHeaderMouseClick)
+    End Sub
+
     Private Sub DGV_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         Dim ultimoIndice As Integer = DGV.Rows.Count - 1
         If e.RowIndex = ultimoIndice AndAlso DGV.Rows(e.RowIndex).Cells(1).Value IsNot Nothing Then
@@ -236,6 +240,10 @@ Public Class Recipes
             MessageBox.Show(CI("Nothing to show", "Nada para mostrar"))
         End If
         If SW_Ex1 = 1 Then : BTDeleteRecipe.Visible = True : End If
+    End Sub
+
+    Private Sub DGVRecipes_MouseClick(sender As Object, e As MouseEventArgs) Handles DGVRecipes.MouseClick
+        ClicEnEncabezadoDeFila(DGVRecipes, e, AddressOf DGVRecipes_RowHeaderMouseClick)
     End Sub
 
     Private Sub DGVRecipes_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGVRecipes.RowHeaderMouseClick

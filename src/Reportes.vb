@@ -153,6 +153,10 @@ Public Class Reportes
     Private Sub DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV.CellContentClick
 
     End Sub
+    Private Sub DGV_MouseClick(sender As Object, e As MouseEventArgs) Handles DGV.MouseClick
+        ClicEnEncabezadoDeFila(DGV, e, AddressOf DGV_RowHeaderMouseClick)
+    End Sub
+
     Private Sub DGV_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         ' With the grid's default blank entry row, the last index is that placeholder row.
         Dim lastRowIndex As Integer = DGV.Rows.Count - 1

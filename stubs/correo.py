@@ -14,7 +14,10 @@ from aiosmtpd.handlers import Mailbox
 from aiosmtpd.smtp import AuthResult
 
 carpeta = os.path.join(os.environ.get("TMPDIR", "/tmp"), "recetas-correo")
-os.makedirs(carpeta, exist_ok=True)
+# Maildir makes tmp/, new/ and cur/ only for a folder that does not exist yet, and the
+# certificate below makes the folder first: so they are made here.
+for sub in ("tmp", "new", "cur"):
+    os.makedirs(os.path.join(carpeta, sub), exist_ok=True)
 # One certificate, kept: cert-sync replaces a trusted one of the same name, and a new one each
 # start would make it drop both.
 certificado = os.path.join(carpeta, "localhost.pem")

@@ -76,11 +76,13 @@ Public Module Ayudas
         Return id
     End Function
 
-    ''' <summary>A click on the header of row fila of a grid, which first makes that row current, as the mouse does.</summary>
+    ''' <summary>A left click at the middle of the header of row fila of a grid, as Mono delivers it to the grid.</summary>
     Public Sub ClicEnFila(grilla As DataGridView, fila As Integer)
-        grilla.CurrentCell = grilla.Rows(fila).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
-        GetType(DataGridView).GetMethod("OnRowHeaderMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grilla,
-            {New DataGridViewCellMouseEventArgs(-1, fila, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+        Dim celda = grilla.GetCellDisplayRectangle(-1, fila, False)
+        Dim raton As New MouseEventArgs(MouseButtons.Left, 1, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2, 0)
+        For Each metodo In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grilla, {raton})
+        Next
     End Sub
 
     ''' <summary>The values of one column of a grid, its entry row left out.</summary>

@@ -64,9 +64,9 @@ Public Class Informes
         Respondiendo(Sub()
                          Forma.CBPregunta.SelectedIndex = 1
                          Assert.True(Forma.DGV.Visible)
-                         ClicEnFila(Forma.DGV, Array.IndexOf(Columna(Forma.DGV, 1), "PAN"))
+                         ClicEnFila(Forma.DGV, Array.IndexOf(Columna(Forma.DGV, 1), "TARTA"))
                          Forma.BTPrint.PerformClick()
                      End Sub, Imprimir(Function() Forma.RichTextBox1, impreso))
-        RecetaImpresa(impreso.Single(), "PAN", "HORNO", "HARINA", "SAL")
+        RecetaImpresa(impreso.Single(), "TARTA", "DULCE", "AZUCAR", "HUEVO")
     End Sub
 End Class
