@@ -300,7 +300,7 @@ Public Class Main
     End Sub
 
     Public Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Process.Start("https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID")
+        AbrirDireccion("https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID")
     End Sub
 
     Private Sub Main_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing

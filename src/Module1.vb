@@ -222,6 +222,14 @@ Module Module1
         manejador(grilla, New DataGridViewCellMouseEventArgs(-1, info.RowIndex, e.X, e.Y, e))
     End Sub
 
+    ''' <summary>
+    ''' Mono 6.8 fails every Process.Start of an address, so on Mono the address goes to xdg-open,
+    ''' the desktop's opener; on .NET the shell hands it to the browser.
+    ''' </summary>
+    Public Sub AbrirDireccion(direccion As String)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Process.Start(direccion) Else Process.Start("xdg-open", direccion)
+    End Sub
+
     Public Function Mensaje(ByVal tx As String) As Boolean
         ' Only Yes returns True. Any other result falls out of the Select and the function returns
         ' the Boolean default, False.

@@ -6,7 +6,7 @@ Public Class TieneClave
     Dim conn As New SQLiteConnection("Data Source=" & dbPath & ";Version=3;UseUTF8Encoding=True;")
 
     Public Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID")
+        AbrirDireccion("https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID")
     End Sub
 
 

@@ -1,6 +1,7 @@
+Imports System.Reflection
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
-' Job 16: HELP > ABOUT.
+' Jobs 16 and 17: HELP > ABOUT, and the donation link.
 Public Class Ayuda
     Public Sub New()
         Preparar()
@@ -20,10 +21,32 @@ Public Class Ayuda
                        Assert.Equal("My recipes (Mis Recetas)", Formas.Forms.About.Label1.Text)
                        Assert.Equal("Developed by: Mellavik System Solution", Formas.Forms.About.Label3.Text)
                    End Sub)
+        Assert.Equal({"https://developer.example"}, Direcciones(registro))
+    End Sub
+
+    <Fact>
+    Public Sub PayHerePayPalAbreLaPaginaDeDonacion()
+        Dim registro = Path.Combine(Path.GetTempPath(), "xdg-open.log")
+        File.Delete(registro)
+        Registrado(0)
+        Respondiendo(Sub()
+                         Formas.Forms.Main.Show()
+                         ' A left click at the link's middle, as Mono delivers it to the LinkLabel.
+                         Dim enlace = Formas.Forms.Main.LinkLabel1
+                         Dim raton As New MouseEventArgs(MouseButtons.Left, 1, enlace.Width \ 2, enlace.Height \ 2, 0)
+                         For Each metodo In {"OnMouseDown", "OnMouseUp"}
+                             GetType(LinkLabel).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(enlace, {raton})
+                         Next
+                     End Sub)
+        Assert.Equal({"https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID"}, Direcciones(registro))
+    End Sub
+
+    ''' <summary>The addresses that a stand-in of stubs/ wrote to registro, once it is there.</summary>
+    Private Shared Function Direcciones(registro As String) As String()
         For i = 1 To 50
             If File.Exists(registro) Then Exit For
             Threading.Thread.Sleep(200)
         Next
-        Assert.Equal({"https://developer.example"}, File.ReadAllLines(registro))
-    End Sub
+        Return File.ReadAllLines(registro)
+    End Function
 End Class
