@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
 ' Jobs 16 and 17: HELP > ABOUT, and the donation link.
@@ -31,12 +30,8 @@ Public Class Ayuda
         Registrado(0)
         Respondiendo(Sub()
                          Formas.Forms.Main.Show()
-                         ' A left click at the link's middle, as Mono delivers it to the LinkLabel.
                          Dim enlace = Formas.Forms.Main.LinkLabel1
-                         Dim raton As New MouseEventArgs(MouseButtons.Left, 1, enlace.Width \ 2, enlace.Height \ 2, 0)
-                         For Each metodo In {"OnMouseDown", "OnMouseUp"}
-                             GetType(LinkLabel).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(enlace, {raton})
-                         Next
+                         ClicEn(enlace, enlace.Width \ 2, enlace.Height \ 2)
                      End Sub)
         Assert.Equal({"https://www.paypal.com/donate/?hosted_button_id=YOUR_BUTTON_ID"}, Direcciones(registro))
     End Sub

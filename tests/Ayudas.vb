@@ -79,9 +79,14 @@ Public Module Ayudas
     ''' <summary>A left click at the middle of the header of row fila of a grid, as Mono delivers it to the grid.</summary>
     Public Sub ClicEnFila(grilla As DataGridView, fila As Integer)
         Dim celda = grilla.GetCellDisplayRectangle(-1, fila, False)
-        Dim raton As New MouseEventArgs(MouseButtons.Left, 1, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2, 0)
+        ClicEn(grilla, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2)
+    End Sub
+
+    ''' <summary>A left click at (x, y) of a control, as Mono delivers it to the control's own mouse handling.</summary>
+    Public Sub ClicEn(control As Control, x As Integer, y As Integer)
+        Dim raton As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
         For Each metodo In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-            GetType(DataGridView).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grilla, {raton})
+            GetType(Control).GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {raton})
         Next
     End Sub
 
