@@ -73,7 +73,7 @@ Module Module1
 
         Dim connectionString As String = "Data Source=" & dbPath & ";Version=3;"
 
-        ' Verifica la existencia de la base de datos y la tabla 'Recetas' antes de cualquier operación
+        ' Verifica la existencia de la base de datos y la tabla 'Recetas1' antes de cualquier operación
         If Not VerificarExistenciaBaseDatos(connectionString) Then
             ' La base de datos o la tabla no existe, entonces crea la base de datos y la tabla
             CrearBaseDeDatos(connectionString)
@@ -85,7 +85,7 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Returns True only when a table named exactly "Recetas" is listed. Any error is shown in a
+    ''' Returns True only when a table named exactly "Recetas1" is listed. Any error is shown in a
     ''' message box and the result stays False.
     ''' </summary>
     Public Function VerificarExistenciaBaseDatos(connectionString As String) As Boolean
@@ -99,9 +99,9 @@ Module Module1
                 ' Obtiene la lista de tablas en la base de datos
                 Dim tablas As DataTable = conn.GetSchema("Tables")
 
-                ' Verifica si la tabla "Recetas" existe
+                ' Verifica si la tabla "Recetas1" existe
                 For Each fila As DataRow In tablas.Rows
-                    If fila("TABLE_NAME").ToString() = "Recetas" Then
+                    If fila("TABLE_NAME").ToString() = "Recetas1" Then
                         yaExiste = True
                         Exit For
                     End If
@@ -117,7 +117,9 @@ Module Module1
     End Function
 
     Public Sub CrearBaseDeDatos(connectionString As String)
-        SQLiteConnection.CreateFile("miBaseDeDatos.sqlite")
+        ' Opening creates the file at the connection string's path when it is absent, and never
+        ' empties one that is there.
+        Using cnn As New SQLiteConnection(connectionString) : cnn.Open() : End Using
 
     End Sub
     Public Sub VerificarYCrearTablaRecetas(connectionString As String)
@@ -213,12 +215,13 @@ Module Module1
     ''' <summary>
     ''' Mono's DataGridView raises no RowHeaderMouseClick, and a click on a row header leaves the
     ''' current row where it was. On Mono, a click there makes that row current and calls the
-    ''' form's own handler; on .NET the grid raises the event itself.
+    ''' form's own handler; on .NET the grid raises the event itself. The blank entry row is not
+    ''' made current, because Mono then adds empty rows in front of it; the handler refuses it.
     ''' </summary>
     Public Sub ClicEnEncabezadoDeFila(grilla As DataGridView, e As MouseEventArgs, manejador As Action(Of Object, DataGridViewCellMouseEventArgs))
         Dim info As DataGridView.HitTestInfo = grilla.HitTest(e.X, e.Y)
         If Type.GetType("Mono.Runtime") Is Nothing OrElse info.Type <> DataGridViewHitTestType.RowHeader Then Exit Sub
-        grilla.CurrentCell = grilla.Rows(info.RowIndex).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
+        If Not grilla.Rows(info.RowIndex).IsNewRow Then grilla.CurrentCell = grilla.Rows(info.RowIndex).Cells.Cast(Of DataGridViewCell)().First(Function(c) c.Visible)
         manejador(grilla, New DataGridViewCellMouseEventArgs(-1, info.RowIndex, e.X, e.Y, e))
     End Sub
 

@@ -203,7 +203,7 @@ Public Class Recipes
 
     Private Sub DGV_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         Dim ultimoIndice As Integer = DGV.Rows.Count - 1
-        If e.RowIndex = ultimoIndice AndAlso DGV.Rows(e.RowIndex).Cells(1).Value IsNot Nothing Then
+        If e.RowIndex = ultimoIndice AndAlso DGV.Rows(e.RowIndex).IsNewRow Then
             MessageBox.Show(CI("This is the last blank row. No action will be taken.", "Esta es la última fila en blanco. No se realizará ninguna acción."))
             Exit Sub
         End If
@@ -254,7 +254,7 @@ Public Class Recipes
         End If
 
         Dim ultimoIndice As Integer = DGVRecipes.Rows.Count - 1
-        If e.RowIndex = ultimoIndice AndAlso DGVRecipes.Rows(e.RowIndex).Cells(0).Value IsNot Nothing Then
+        If e.RowIndex = ultimoIndice AndAlso DGVRecipes.Rows(e.RowIndex).IsNewRow Then
             MessageBox.Show(CI("This is the last blank row. No action will be taken.", "Esta es la última fila en blanco. No se realizará ninguna acción."))
             Exit Sub
         End If
@@ -366,8 +366,8 @@ Public Class Recipes
             DGVRecipes.DataSource = dt.Tables(0)
             DGVRecipes.DataSource = dv
             '----------------------------------------------
-            DGV.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-            DGV.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
+            DGVRecipes.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+            DGVRecipes.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
             With DGVRecipes
                 ' At the designer width of 712 these come to 50, 50, 214 and 36 pixels, and column
                 ' 3 takes what is left.
@@ -431,9 +431,9 @@ Public Class Recipes
             ' SW_Ex1 = 1 means a recipe picked from DGV, or one that already got its first
             ' ingredient. SW_Ex1 = 0 means a new recipe that has no Recetas1 row yet.
             If SW_Ex1 = 1 Then
-                ' This matches on nombre, not id, so a renamed recipe is not reached here. Renames
-                ' are written by btnGuardar_Click, which matches on id.
-                Dim cmd As New SQLiteCommand("UPDATE Recetas1 Set labortime= @labortime ,categoria= @categoria, cooktime=@cooktime,autor= @autor, temperatura= @temperatura, personas=@personas, notas =@notas where nombre =@nombre ", conn)
+                ' This matches on id, so another recipe of the same name is left alone. The name
+                ' itself is not set here; renames are written by btnGuardar_Click.
+                Dim cmd As New SQLiteCommand("UPDATE Recetas1 Set labortime= @labortime ,categoria= @categoria, cooktime=@cooktime,autor= @autor, temperatura= @temperatura, personas=@personas, notas =@notas where id=@id ", conn)
                 cmd.Parameters.AddWithValue("@labortime", CBLaborTme.Text)
                 cmd.Parameters.AddWithValue("@categoria", cbCategoria.Text)
                 cmd.Parameters.AddWithValue("@cooktime", Cooking.Text)
@@ -441,7 +441,7 @@ Public Class Recipes
                 cmd.Parameters.AddWithValue("@temperatura", CBTemperture.Text)
                 cmd.Parameters.AddWithValue("@personas", CBPersonas.Text)
                 cmd.Parameters.AddWithValue("@notas", TNotas.Text)
-                cmd.Parameters.AddWithValue("@nombre", Tnombre.Text)
+                cmd.Parameters.AddWithValue("@id", CStr(M_id1))
                 cmd.ExecuteNonQuery()
                 Threading.Thread.Sleep(400)
             ElseIf SW_Ex1 = 0 Then

@@ -160,8 +160,8 @@ Public Class Reportes
     Private Sub DGV_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DGV.RowHeaderMouseClick
         ' With the grid's default blank entry row, the last index is that placeholder row.
         Dim lastRowIndex As Integer = DGV.Rows.Count - 1
-        If e.RowIndex = lastRowIndex AndAlso DGV.Rows(e.RowIndex).Cells(1).Value IsNot Nothing Then
-            ' Es la última fila en blanco y tiene datos, por lo tanto, no hace nada
+        If e.RowIndex = lastRowIndex AndAlso DGV.Rows(e.RowIndex).IsNewRow Then
+            ' Es la última fila en blanco, por lo tanto, no hace nada
             MessageBox.Show(CI("This is the last blank row. No action will be taken.", "Esta es la última fila en blanco. No se realizará ninguna acción."))
             Return
         End If
@@ -252,8 +252,8 @@ Public Class Reportes
 
             DGVRecipes.DataSource = dv
 
-            DGV.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-            DGV.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
+            DGVRecipes.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+            DGVRecipes.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
 
             With DGVRecipes
 
@@ -395,8 +395,8 @@ Public Class Reportes
 
                             DGVRecipes.DataSource = dv
 
-                            DGV.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-                            DGV.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
+                            DGVRecipes.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                            DGVRecipes.DefaultCellStyle.Font = New Font("Arial Narrow", 8)
 
                             With DGVRecipes
 
@@ -431,6 +431,11 @@ Public Class Reportes
                         ' Agregar una página en blanco después de cada receta
                         doc.NewPage()
                     Next
+                    ' The path is shown only when recipes were written and the file is complete.
+                    If doc.IsOpen() Then
+                        doc.Close()
+                        MessageBox.Show(CI("File Save AS: " & filePath, "Archivo fué Guardado en: " & filePath))
+                    End If
 
                 Catch ex As Exception
                     ' Maneja el error de manera adecuada, por ejemplo, mostrando un mensaje al usuario
@@ -438,10 +443,8 @@ Public Class Reportes
                 Finally
                     ' Cerrar la conexión y el documento PDF
                     conn.Close()
-                    ' This runs on success, on error and when no rows came back. The message that
-                    ' follows is shown in every case.
+                    ' After an error this closes what was written so far; no path is shown then.
                     doc.Close()
-                    MessageBox.Show(CI("File Save AS: " & filePath, "Archivo fué Guardado en: " & filePath))
 
                 End Try
             End Using

@@ -48,10 +48,11 @@ Public Class Informes
     End Sub
 
     <Fact>
-    Public Sub SinRecetasSeMuestraLaRutaYNoSeEscribeNada()
+    Public Sub SinRecetasNoSeEscribeNadaNiSeMuestraLaRuta()
         Dim carpetaPdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "PDF")
         Dim antes = If(Directory.Exists(carpetaPdf), Directory.GetFiles(carpetaPdf).Select(Function(f) f & File.GetLastWriteTimeUtc(f).Ticks).ToArray(), {})
-        TodasAlPdf()
+        Abrir()
+        Respondiendo(Sub() Forma.BTPrint.PerformClick())
         Assert.Equal(antes, Directory.GetFiles(carpetaPdf).Select(Function(f) f & File.GetLastWriteTimeUtc(f).Ticks))
     End Sub
 
@@ -64,9 +65,11 @@ Public Class Informes
         Respondiendo(Sub()
                          Forma.CBPregunta.SelectedIndex = 1
                          Assert.True(Forma.DGV.Visible)
+                         ClicEnFila(Forma.DGV, Forma.DGV.NewRowIndex)
                          ClicEnFila(Forma.DGV, Array.IndexOf(Columna(Forma.DGV, 1), "TARTA"))
                          Forma.BTPrint.PerformClick()
-                     End Sub, Imprimir(Function() Forma.RichTextBox1, impreso))
+                     End Sub, Pulsar("OK"), Imprimir(Function() Forma.RichTextBox1, impreso))
+        Assert.Equal("This is the last blank row. No action will be taken.", Dialogos.First())
         RecetaImpresa(impreso.Single(), "TARTA", "DULCE", "AZUCAR", "HUEVO")
     End Sub
 End Class
