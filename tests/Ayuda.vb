@@ -1,6 +1,6 @@
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
-' Jobs 16 and 17: HELP > ABOUT, and the donation link.
+' HELP > ABOUT, and the donation link.
 Public Class Ayuda
     Public Sub New()
         Preparar()

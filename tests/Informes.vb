@@ -1,6 +1,6 @@
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
-' Jobs 12 and 13: FILES > REPORTS, ALL to a PDF or SELECT ONE to the printer.
+' FILES > REPORTS, ALL to a PDF or SELECT ONE to the printer.
 Public Class Informes
     Public Sub New()
         Preparar()

@@ -1,7 +1,7 @@
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 Imports Ajustes = RecetasCulinarias_Mellavik.My.MySettings
 
-' Jobs started from Main: trial, licence key, licence menu, language, backup, restore and exit.
+' What Main starts: trial, licence key, licence menu, language, backup, restore and exit.
 Public Class Principal
     Public Sub New()
         Preparar()

@@ -1,6 +1,6 @@
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
-' Jobs 7 to 10: FILES > RECIPES MAINTENANCE.
+' FILES > RECIPES MAINTENANCE.
 Public Class Recetas
     Public Sub New()
         Preparar()

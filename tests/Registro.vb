@@ -1,6 +1,6 @@
 Imports Formas = RecetasCulinarias_Mellavik.My.MyProject
 
-' Job 2: the registration form that a first start opens, with the mail stand-in running.
+' The registration form that a first start opens, with the mail stand-in running.
 Public Class Registro
     Public Sub New()
         Preparar()
