@@ -149,7 +149,7 @@ Public Class Main
         Application.Exit()
     End Sub
 
-    Private Sub CUsersteye1DocumentsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecipesMenuItem.Click
+    Private Sub RecipesMenuItem_Click(sender As Object, e As EventArgs) Handles RecipesMenuItem.Click
         Recipes.Show()
     End Sub
 
@@ -157,13 +157,11 @@ Public Class Main
         ' Label2 holds the current language code; clicking the banner switches between US and SP,
         ' then Rev_CI saves the choice and relabels everything.
         If Label2.Text = "US" Then
-            Dim Ruta As Image = My.Resources.Resources.spbanner
-            PictureBox1.Image = Ruta
+            PictureBox1.Image = My.Resources.Resources.spbanner
             Label2.Text = "SP"
             idioma = Label2.Text
         ElseIf Label2.Text = "SP" Then
-            Dim Ruta As Image = My.Resources.Resources.usbanner
-            PictureBox1.Image = Ruta
+            PictureBox1.Image = My.Resources.Resources.usbanner
             Label2.Text = "US"
             idioma = Label2.Text
 
