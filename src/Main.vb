@@ -11,11 +11,11 @@ Public Class Main
     ''' </summary>
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A setting of 0 selects US and 1 selects SP; any other value leaves idioma as it was.
-        XC = My.Settings.idioma_
+        IndiceIdioma = My.Settings.idioma_
 
-        If XC = 0 Then
+        If IndiceIdioma = 0 Then
             idioma = "US"
-        ElseIf XC = 1 Then
+        ElseIf IndiceIdioma = 1 Then
             idioma = "SP"
         End If
         Label2.Text = idioma
@@ -178,12 +178,12 @@ Public Class Main
     Public Sub Rev_CI()
 
         If idioma = "US" Then
-            XC = 0
+            IndiceIdioma = 0
         ElseIf idioma = "SP" Then
-            XC = 1
+            IndiceIdioma = 1
         End If
 
-        My.Settings.idioma_ = XC
+        My.Settings.idioma_ = IndiceIdioma
         My.Settings.Save()
 
 

@@ -22,7 +22,7 @@ Module Module1
     Public M_id1 As Integer, M_id2 As String
 
     Public MMensaje As String
-    Public XC, SW_Ex1, SW_Ex2, DiferenciaDeDias, Digitar123 As Integer
+    Public IndiceIdioma, SW_Ex1, SW_Ex2, DiferenciaDeDias, Digitar123 As Integer
 
     Public M_nombre As String
     Public M_categoria As String
