@@ -32,7 +32,7 @@ Public Class Recipes
                 ' Checked sorts by category.
                 If CheckBox2.CheckState = CheckState.Checked Then
                     sql = "Select * from Recetas1 " & " ORDER BY categoria"
-                ElseIf CheckBox2.CheckState = 0 Then
+                ElseIf CheckBox2.CheckState = CheckState.Unchecked Then
                     sql = "Select * from Recetas1" & " ORDER BY nombre "
                 End If
             End If
@@ -162,7 +162,7 @@ Public Class Recipes
     End Sub
 
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
-        If CheckBox2.CheckState = 0 Then
+        If CheckBox2.CheckState = CheckState.Unchecked Then
             CheckBox2.Text = CI("Order By Name", "Ordenado por Nombre") : LlenarDGV()
         ElseIf CheckBox2.CheckState = CheckState.Checked Then
             CheckBox2.Text = CI("Order By Category", "Ordenado por Categoria") : LlenarDGV()
@@ -426,8 +426,7 @@ Public Class Recipes
         Try
 
 
-            ' State 0 is ConnectionState.Closed.
-            If conn.State = 0 Then conn.Open()
+            If conn.State = ConnectionState.Closed Then conn.Open()
             ' SW_Ex1 = 1 means a recipe picked from DGV, or one that already got its first
             ' ingredient. SW_Ex1 = 0 means a new recipe that has no Recetas1 row yet.
             If SW_Ex1 = 1 Then
@@ -473,7 +472,7 @@ Public Class Recipes
 
             Try
                 ' The insert branch above may leave conn open, hence the state check.
-                If conn.State = 0 Then conn.Open()
+                If conn.State = ConnectionState.Closed Then conn.Open()
                 If SW_Ex2 = 1 Then
                     ' M_id2 must hold a numeric id here. CInt fails on the empty string that
                     ' btnCerrargbmodificar_Click leaves, and the Catch below reports it.
@@ -516,7 +515,7 @@ Public Class Recipes
         Catch ex As Exception
             MessageBox.Show(ex.Message & "- Error 2 M_Codigo -")
         Finally
-            If conn.State = 0 Then conn.Open()
+            If conn.State = ConnectionState.Closed Then conn.Open()
         End Try
         ' conn is left closed because LlenarDGV and Llenarreceta each open it themselves.
         If conn.State = ConnectionState.Open Then conn.Close()
@@ -976,7 +975,7 @@ Public Class Recipes
     ''' </summary>
     Private Sub btnGuardar_Click(sender As Object, e As EventArgs) Handles btnGuardar.Click
         Try
-            If conn.State = 0 Then conn.Open()
+            If conn.State = ConnectionState.Closed Then conn.Open()
 
             If SW_Ex1 = 1 Then
                 Dim cmd As New SQLiteCommand("UPDATE Recetas1 Set nombre =@nombre,labortime= @labortime ,categoria= @categoria, cooktime=@cooktime,autor= @autor, temperatura= @temperatura, personas=@personas, notas =@notas where id=@id ", conn)
