@@ -267,7 +267,7 @@ Public Class Recipes
             M_ingrediente = DGVRecipes.Item(2, DGVRecipes.CurrentRow.Index).Value
             M_comentario = DGVRecipes.Item(3, DGVRecipes.CurrentRow.Index).Value
             M_estado = DGVRecipes.Item(4, DGVRecipes.CurrentRow.Index).Value
-            M_id2 = CInt(DGVRecipes.Item(5, DGVRecipes.CurrentRow.Index).Value)
+            M_id2 = DGVRecipes.Item(5, DGVRecipes.CurrentRow.Index).Value
             M_codigo = DGVRecipes.Item(6, DGVRecipes.CurrentRow.Index).Value
             TM_cantidad.Text = M_cantidad
             CBM_medida.Text = M_medida
