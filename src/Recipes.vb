@@ -696,10 +696,10 @@ Public Class Recipes
     Private Sub BTPdf_Click(sender As Object, e As EventArgs) Handles BTPdf.Click
         ' The box stays visible while it is filled and is hidden again after printing.
         RichTextBox1.Visible = True
-        TuMetodoParaLlenarRichTextBox()
+        ImprimirReceta()
     End Sub
 
-    Private Sub TuMetodoParaLlenarRichTextBox()
+    Private Sub ImprimirReceta()
         '-------------------------
         Dim nuevoAncho As Integer = 518
         Dim nuevoAlto As Integer = 672

@@ -290,7 +290,7 @@ Public Class Reportes
             rutinaimpresion()
         Else
 
-            TuMetodoParaLlenarRichTextBox()
+            ImprimirReceta()
         End If
 
     End Sub
@@ -339,7 +339,7 @@ Public Class Reportes
                         M_personas = CStr(row("personas"))
                         M_notas = CStr(row("notas"))
                         ' The controls are set because both the ingredient query below and
-                        ' TuMetodoParaLlenarRichTextBox read their values from them, not from the
+                        ' ImprimirReceta read their values from them, not from the
                         ' M_ variables.
                         Tnombre.Text = M_nombre
                         CBCategoria.Text = M_categoria
@@ -427,7 +427,7 @@ Public Class Reportes
                         RichTextBox1.Clear()
 
                         'esta rutina llena el Richtextbox para imprimir
-                        TuMetodoParaLlenarRichTextBox()
+                        ImprimirReceta()
                         ' Agregar una página en blanco después de cada receta
                         doc.NewPage()
                     Next
@@ -454,7 +454,7 @@ Public Class Reportes
     ''' This builds the text for both modes. The CBPregunta test at the end decides whether it is
     ''' printed or added to the open PDF.
     ''' </summary>
-    Private Sub TuMetodoParaLlenarRichTextBox()
+    Private Sub ImprimirReceta()
 
 
         ' Definir las dimensiones del RichTextBox personalizado
