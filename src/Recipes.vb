@@ -270,13 +270,13 @@ Public Class Recipes
             M_id2 = DGVRecipes.Item(5, DGVRecipes.CurrentRow.Index).Value
             M_codigo = DGVRecipes.Item(6, DGVRecipes.CurrentRow.Index).Value
             TM_cantidad.Text = M_cantidad
-            CBM_medida.Text = M_medida
             TM_ingrediente.Text = M_ingrediente
             TM_comentario.Text = M_comentario
             CBM_Estado.Text = M_estado
             LBM_id.Text = M_id2
             GBModify.Visible = True
             LLenar_CBM_medida()
+            CBM_medida.Text = M_medida
             ' This centres the panel in the client area. With the designer client size of 1291×604
             ' and the 500×300 panel, x = 791/2 = 395.5, which the Integer conversion rounds to the
             ' even 396, and y = 152.

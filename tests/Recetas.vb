@@ -96,6 +96,8 @@ Public Class Recetas
         Receta("PAN", "HORNO", "HARINA", "SAL")
         Dim id = Receta("TARTA", "DULCE", "AZUCAR", "HUEVO")
         Dim otra = Receta("TORTA", "FRIO")
+        ' LITRO comes first in the measure list, before the TAZA of the line that is changed.
+        Sql("UPDATE Recetas2 SET medida = 'LITRO' WHERE ingrediente = 'SAL'")
         Sql("UPDATE Recetas1 SET autor = 'LUIS' WHERE id = @p0", otra)
         Abrir()
         Respondiendo(Sub()
@@ -123,8 +125,8 @@ Public Class Recetas
         Assert.Equal({"TORTA"}, Sql("SELECT nombre FROM Recetas1 WHERE id = @p0", id).Single())
         ' The other recipe of the same name keeps its own header.
         Assert.Equal({"LUIS", "FRIO", "NOTAS DE TORTA"}, Sql("SELECT autor, categoria, notas FROM Recetas1 WHERE id = @p0", otra).Single())
-        Assert.Equal({"TORTA AZUCAR", "TORTA HUEVOS", "PAN HARINA", "PAN SAL"},
-                     Sql("SELECT nombre || ' ' || ingrediente FROM Recetas2 ORDER BY codigo DESC, id").Select(Function(f) CStr(f(0))))
+        Assert.Equal({"TORTA TAZA AZUCAR", "TORTA TAZA HUEVOS", "PAN TAZA HARINA", "PAN LITRO SAL"},
+                     Sql("SELECT nombre || ' ' || medida || ' ' || ingrediente FROM Recetas2 ORDER BY codigo DESC, id").Select(Function(f) CStr(f(0))))
     End Sub
 
     <Fact>
