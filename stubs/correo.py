@@ -18,14 +18,16 @@ carpeta = os.path.join(os.environ.get("TMPDIR", "/tmp"), "recetas-correo")
 # certificate below makes the folder first: so they are made here.
 for sub in ("tmp", "new", "cur"):
     os.makedirs(os.path.join(carpeta, sub), exist_ok=True)
-# One certificate, kept: cert-sync replaces a trusted one of the same name, and a new one each
-# start would make it drop both.
+# One certificate, kept while the folder is. A new one shares its file name in Mono's user store
+# with the localhost certificate trusted before: the first sync adds it and then removes the old
+# one under that name, which leaves neither, and the second sync adds it.
 certificado = os.path.join(carpeta, "localhost.pem")
 if not os.path.exists(certificado):
     subprocess.run(["openssl", "req", "-x509", "-newkey", "rsa:2048", "-nodes", "-days", "3650",
                     "-subj", "/CN=localhost", "-addext", "subjectAltName=DNS:localhost",
                     "-keyout", certificado, "-out", certificado], check=True, capture_output=True)
-subprocess.run(["cert-sync", "--user", certificado], check=True, capture_output=True)
+for _ in range(2):
+    subprocess.run(["cert-sync", "--user", certificado], check=True, capture_output=True)
 
 tls = ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER)
 tls.minimum_version = ssl.TLSVersion.TLSv1
